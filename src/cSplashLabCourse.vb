@@ -2645,6 +2645,11 @@ Public NotInheritable Class cSplashLabCourse
             configXmlDoc1.Save(objConfig.FilePath)
             ' Create configuration object after appConfig file update (This allows app to run on first try after configFile was missing.. configFile is generated which is OK)
             objConfig = System.Configuration.ConfigurationManager.OpenExeConfiguration(ConfigurationUserLevel.None)
+            ' Mono's ConfigurationManager.GetSection keeps the file as read at start-up, before it
+            ' was rebuilt, and its RefreshSection does nothing; dropping that copy makes it read the
+            ' rebuilt file.
+            Dim ConfigSystem As Object = GetType(System.Configuration.ConfigurationManager).GetProperty("ConfigurationSystem", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).GetValue(Nothing)
+            ConfigSystem.GetType().GetField("cfg", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(ConfigSystem, Nothing)
         Catch ex As Exception
         End Try
 
