@@ -45,6 +45,16 @@ Partial Friend Class CIOSpace
     ''' </summary>
     Private WithEvents _FrmControls As cIOPort_FrmControls = Nothing
 
+    ''' <summary>
+    ''' A switch click flips the pin's output value; a button press flips it and the release flips
+    ''' it back. The new value is sent to the board and colours the clicked pin.
+    ''' </summary>
+    Private Sub FrmControls_IO_Pin_Flip(ByVal sender As Object, ByVal PortName As String, ByVal PinIndex As Integer) Handles _FrmControls.IO_Switch_Toggle, _FrmControls.IO_Button_Press, _FrmControls.IO_Button_Release
+        Dim NewVal As Byte = 1 - Me(PortName, PinIndex, False)
+        Me(PortName, PinIndex, True) = NewVal
+        _FrmControls.IO_Label_Color(sender) = NewVal
+    End Sub
+
     Private GP_B As cIOPort
     Private GP_D As cIOPort
     Private GP_F As cIOPort

@@ -290,6 +290,26 @@ Friend Class cIOPort
 #End Region
 
 
+    ''' <summary>
+    ''' Input bits as last coloured; _Colorized stays False until the first colouring, which
+    ''' colours every pin.
+    ''' </summary>
+    Private _Colorized_In_Vals As Byte = 0
+    Private _Colorized As Boolean = False
+    ''' <summary>
+    ''' Colours the label of each pin whose input value changed since the last call: 0 green, 1 red.
+    ''' </summary>
+    Friend Sub Colorize_IO_INVALS_Change()
+        If Me.GP Is Nothing Then Exit Sub
+        For Each Pin As cIOPort_GPPin In Me.GP
+            Dim LastVal As Byte = CType((Me._Colorized_In_Vals >> CInt(Pin.PinNr)) And 1, Byte)
+            If Not Me._Colorized OrElse Pin.IN_VAL <> LastVal Then
+                Me._FrmControls.IO_Label_Color(Me.PortName, Pin.PinIdx) = Pin.IN_VAL
+            End If
+        Next
+        Me._Colorized_In_Vals = Me._Compact_In_Vals
+        Me._Colorized = True
+    End Sub
     ''''''''''''''''''''' USB: DEBUG
     Friend Function Print() As String
         ' Concatenates each pin's debug line followed by vbCrLf, then drops the last character of

@@ -102,7 +102,56 @@ Partial Class cIOPort_FrmControls
         Call Load_Configuration(ConfigName, "B")
         Call Load_Configuration(ConfigName, "D")
         Call Load_Configuration(ConfigName, "F")
-
+        AddHandler HostForm.Resize, AddressOf frmMain_Resize
+        Call frmMain_Resize(HostForm, System.EventArgs.Empty)
+    End Sub
+    ''' <summary>
+    ''' Shows each pin label's Tooltip entry.
+    ''' </summary>
+    Private ReadOnly PinToolTip As New ToolTip
+    '
+    ' builds the strip of one port on the host form, with a pin box and a label for each enabled pin
+    ' (a PIN_n section with entries); a port missing from the configuration gets no strip
+    Private Sub Load_Configuration(ConfigName As String, PortName As String)
+        Dim MyConfiguration As System.Configuration.Configuration = System.Configuration.ConfigurationManager.OpenExeConfiguration(System.Configuration.ConfigurationUserLevel.None)
+        Dim PortGroup As System.Configuration.ConfigurationSectionGroup = MyConfiguration.SectionGroups(ConfigName).SectionGroups("PORT_" & PortName)
+        If PortGroup Is Nothing Then
+            Exit Sub
+        End If
+        Dim PortBox As New PictureBox
+        PortBox.Name = ConfigName & "_PORT_" & PortName
+        PortBox.Size = New System.Drawing.Size(HostForm.ClientSize.Width, PICBOX_HEIGHT)
+        HostForm.Controls.Add(PortBox)
+        ' the index counts enabled pins only, as cIOPort_GPPin.PinIdx does
+        Dim PinIndex As Integer = 0
+        For PinNr As Integer = 0 To NR_PINS_PER_PORT - 1
+            Dim PinSection As System.Configuration.ConfigurationSection = PortGroup.Sections("PIN_" & PinNr.ToString())
+            If PinSection Is Nothing Then Continue For
+            Dim PinSettings As System.Collections.Specialized.NameValueCollection = System.Configuration.ConfigurationManager.GetSection(ConfigName & "/PORT_" & PortName & "/PIN_" & PinNr.ToString())
+            If PinSettings.Count = 0 Then Continue For
+            Dim PinBox As New PictureBox
+            PinBox.Name = PortBox.Name & "_CH# " & PinIndex.ToString
+            PinBox.BorderStyle = BorderStyle.FixedSingle
+            PinBox.Size = New System.Drawing.Size(PortBox.Width \ NR_PINS_PER_PORT, PICBOX_HEIGHT)
+            PinBox.Left = PinIndex * PinBox.Width
+            PortBox.Controls.Add(PinBox)
+            Dim PinLabel As New Label
+            PinLabel.Name = PinBox.Name & "_LBL"
+            PinLabel.Dock = DockStyle.Fill
+            PinLabel.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+            PinLabel.Text = PinSettings("Description")
+            PinBox.Controls.Add(PinLabel)
+            PinToolTip.SetToolTip(PinLabel, PinSettings("Tooltip"))
+            ' the label fills its pin box, so it takes the clicks; the handlers read its Parent
+            Select Case UCase(PinSettings("Operation"))
+                Case "BUTTON"
+                    AddHandler PinLabel.MouseDown, AddressOf PicBoxesButton_Down
+                    AddHandler PinLabel.MouseUp, AddressOf PicBoxesButton_Up
+                Case "SWITCH"
+                    AddHandler PinLabel.Click, AddressOf PicBoxesButton_Click
+            End Select
+            PinIndex += 1
+        Next
     End Sub
     '
     ' resizes the pin frames so that the are spread along the width of the frm1 

@@ -110,14 +110,17 @@ Friend Class cIOPort_GPPin
         If (MySectionGroupSection Is Nothing) Then Exit Sub
 
         Dim MySection As NameValueCollection
-        MySection = CType(ConfigurationManager.GetSection(MySectionGroupSection.SectionInformation.SectionName), NameValueCollection)
+        ' Mono leaves SectionInformation.SectionName empty for these sections, so the path is built
+        ' from its parts, as ConfigName/PORT_<PortName>/PIN_<n>.
+        Dim SectionName As String = ConfigName & "/PORT_" & PortName & "/PIN_" & _PinNr.ToString()
+        MySection = CType(ConfigurationManager.GetSection(SectionName), NameValueCollection)
         ' An empty section also leaves the pin disabled.
         If MySection.Count = 0 Then
             Exit Sub
         End If
 
         ' Save the section name, for future referral:
-        Me._Name = Replace(MySectionGroupSection.SectionInformation.SectionName, "/", "_", 1, -1, CompareMethod.Binary)
+        Me._Name = Replace(SectionName, "/", "_", 1, -1, CompareMethod.Binary)
 
         ' Only reached with a non-empty section; the Name derived above turns a path such as
         ' X/PORT_A/PIN_0 into X_PORT_A_PIN_0.
@@ -163,7 +166,7 @@ Friend Class cIOPort_GPPin
             Case "1"
                 OUT_VAL = 1
             Case Else
-                MyMarshalToForm("AddItemToListBox", "Invalid configuration value set for parameter 'Value':" & UCase(section("Pin Value")) & vbTab & "Valid input: 0/1")
+                MyMarshalToForm("AddItemToListBox", "Invalid configuration value set for parameter 'Value':" & UCase(section("Value")) & vbTab & "Valid input: 0/1")
         End Select
 
         ' INPUT clears this pin's bit in the parent's direction byte and OUTPUT sets it.
@@ -175,7 +178,7 @@ Friend Class cIOPort_GPPin
                 ' Used as output
                 DIR = 1
             Case Else
-                MyMarshalToForm("AddItemToListBox", "Invalid configuration value set for parameter 'Direction':" & UCase(section("Pin Direction")) & vbTab & "Valid input: INPUT/OUTPUT")
+                MyMarshalToForm("AddItemToListBox", "Invalid configuration value set for parameter 'Direction':" & UCase(section("Direction")) & vbTab & "Valid input: INPUT/OUTPUT")
         End Select
 
         Select Case UCase(section("Operation"))
@@ -186,7 +189,7 @@ Friend Class cIOPort_GPPin
                 ' BUTTON
                 Mode = cIOPort_GPPin.MODE_BUTTON
             Case Else
-                MyMarshalToForm("AddItemToListBox", "Invalid configuration value set for parameter 'Operation':" & UCase(section("Pin Operation")) & vbTab & "Valid input: SWITCH/BUTTON")
+                MyMarshalToForm("AddItemToListBox", "Invalid configuration value set for parameter 'Operation':" & UCase(section("Operation")) & vbTab & "Valid input: SWITCH/BUTTON")
         End Select
 
         ' Taken as written; a missing key yields Nothing, which is what NameValueCollection
