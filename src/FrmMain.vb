@@ -4,7 +4,7 @@
 ''' </summary>
 Public Class FrmMain
 
-    Private IOSpace As CIOSpace = Nothing
+    Friend IOSpace As CIOSpace = Nothing
     Private KeyConverter As cConvertKeySet1ToKeySet2Codes = Nothing
 
     ''' <summary>
