@@ -196,7 +196,7 @@ Class cConvertKeySet1ToKeySet2Codes
                                           New cConvertKeySet1ToKeySet2(Keys.O, 25, {&H18}, {&H44}, {&H98}, {&HF0, &H44}, "o", "O"), _
                                           New cConvertKeySet1ToKeySet2(Keys.P, 26, {&H19}, {&H4D}, {&H99}, {&HF0, &H4D}, "p", "P"), _
                                           New cConvertKeySet1ToKeySet2(Keys.OemOpenBrackets, 27, {&H1A}, {&H54}, {&H9A}, {&HF0, &H54}, "[", "{"), _
-                                          New cConvertKeySet1ToKeySet2(Keys.OemCloseBrackets, 28, {&H1B}, {&H5B}, {&H9B}, {&HF0, &H5B}, "]", "},"), _
+                                          New cConvertKeySet1ToKeySet2(Keys.OemCloseBrackets, 28, {&H1B}, {&H5B}, {&H9B}, {&HF0, &H5B}, "]", "}"), _
                                           New cConvertKeySet1ToKeySet2(Keys.Capital, 30, {&H3A}, {&H58}, {&HBA}, {&HF0, &H58}, "Caps Lock", ""), _
                                           New cConvertKeySet1ToKeySet2(Keys.A, 31, {&H1E}, {&H1C}, {&H9E}, {&HF0, &H1C}, "a", "A"), _
                                           New cConvertKeySet1ToKeySet2(Keys.S, 32, {&H1F}, {&H1B}, {&H9F}, {&HF0, &H1B}, "s", "S"), _
@@ -220,7 +220,7 @@ Class cConvertKeySet1ToKeySet2Codes
                                           New cConvertKeySet1ToKeySet2(Keys.M, 52, {&H32}, {&H3A}, {&HB2}, {&HF0, &H3A}, "m", "M"), _
                                           New cConvertKeySet1ToKeySet2(Keys.Oemcomma, 53, {&H33}, {&H41}, {&HB3}, {&HF0, &H41}, ",", "<"), _
                                           New cConvertKeySet1ToKeySet2(Keys.OemPeriod, 54, {&H34}, {&H49}, {&HB4}, {&HF0, &H49}, ".", ">"), _
-                                          New cConvertKeySet1ToKeySet2(Keys.OemQuestion, 55, {&H35}, {&H4A}, {&HB5}, {&HF0, &H4A}, "", "?"), _
+                                          New cConvertKeySet1ToKeySet2(Keys.OemQuestion, 55, {&H35}, {&H4A}, {&HB5}, {&HF0, &H4A}, "/", "?"), _
                                           New cConvertKeySet1ToKeySet2(Keys.ShiftKey, 57, {&H36}, {&H59}, {&HB6}, {&HF0, &H59}, "Right Shift", ""), _
                                           New cConvertKeySet1ToKeySet2(Keys.ControlKey, 58, {&H1D}, {&H14}, {&H9D}, {&HF0, &H14}, "Left Ctrl", ""), _
                                           New cConvertKeySet1ToKeySet2(Keys.Menu, 60, {&H38}, {&H11}, {&HB8}, {&HF0, &H11}, "Left Alt", ""), _
@@ -228,7 +228,7 @@ Class cConvertKeySet1ToKeySet2Codes
                                           New cConvertKeySet1ToKeySet2(Keys.Menu, 62, {&HE0, &H38}, {&HE0, &H11}, {&HE0, &HB8}, {&HE0, &HF0, &H11}, "Right Alt", ""), _
                                           New cConvertKeySet1ToKeySet2(Keys.RControlKey, 64, {&HE0, &H1D}, {&HE0, &H14}, {&HE0, &H9D}, {&HE0, &HF0, &H14}, "Right Ctrl", ""), _
                                           New cConvertKeySet1ToKeySet2(Keys.Insert, 75, {&HE0, &H52}, {&HE0, &H70}, {&HE0, &HD2}, {&HE0, &HF0, &H70}, "Insert", ""), _
-                                          New cConvertKeySet1ToKeySet2(Keys.Delete, 76, {&HE0, &H4B}, {&HE0, &H71}, {&HE0, &HCB}, {&HE0, &HF0, &H71}, "Delete", ""), _
+                                          New cConvertKeySet1ToKeySet2(Keys.Delete, 76, {&HE0, &H53}, {&HE0, &H71}, {&HE0, &HD3}, {&HE0, &HF0, &H71}, "Delete", ""), _
                                           New cConvertKeySet1ToKeySet2(Keys.Left, 79, {&HE0, &H4B}, {&HE0, &H6B}, {&HE0, &HCB}, {&HE0, &HF0, &H6B}, "Left Arrow", ""), _
                                           New cConvertKeySet1ToKeySet2(Keys.Home, 80, {&HE0, &H47}, {&HE0, &H6C}, {&HE0, &HC7}, {&HE0, &HF0, &H6C}, "Home", ""), _
                                           New cConvertKeySet1ToKeySet2(Keys.End, 81, {&HE0, &H4F}, {&HE0, &H69}, {&HE0, &HCF}, {&HE0, &HF0, &H69}, "End", ""), _

@@ -312,13 +312,14 @@ Friend Class cIOPort
     End Sub
     ''''''''''''''''''''' USB: DEBUG
     Friend Function Print() As String
-        ' Concatenates each pin's debug line followed by vbCrLf, then drops the last character of
-        ' the result.
+        ' Concatenates each pin's debug line followed by vbCrLf, then drops the final vbCrLf; a
+        ' port without pins gives an empty string.
         Dim S As String = ""
+        If Me.GP Is Nothing Then Return S
         For Each Pin As cIOPort_GPPin In Me.GP
             S &= Pin.Print & vbCrLf
         Next
-        Return Left(S, S.Length - 1)
+        Return Left(S, Math.Max(S.Length - 2, 0))
     End Function
 
 #Region "Compact I/O VAlue access"

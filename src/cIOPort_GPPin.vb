@@ -229,7 +229,7 @@ Friend Class cIOPort_GPPin
     ''' waits until it returns.
     ''' </summary>
     Private Sub MyMarshalToForm(ByVal action As String, ByVal textToDisplay As String)
-        If (_Frm.IsDisposed) Then Exit Sub
+        If (_Frm Is Nothing OrElse _Frm.IsDisposed) Then Exit Sub
 
         Dim args(1) As Object
         args(0) = action
@@ -290,9 +290,9 @@ Friend Class cIOPort_GPPin
 
         End Select
 
-        S &= "Out value:" & vbTab & Me.OUT_VAL.ToString()
-        S &= "In value:" & vbTab & Me.IN_VAL.ToString()
-        S &= "Description:" & vbTab & Me.Description
+        S &= "Out value:" & vbTab & Me.OUT_VAL.ToString() & vbTab
+        S &= "In value:" & vbTab & Me.IN_VAL.ToString() & vbTab
+        S &= "Description:" & vbTab & Me.Description & vbTab
         S &= "Tooltip:" & vbTab & Me.Tooltip
         Return S
     End Function

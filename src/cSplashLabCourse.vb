@@ -51,8 +51,8 @@ Public NotInheritable Class cSplashLabCourse
         Dim objConfig As System.Configuration.Configuration = System.Configuration.ConfigurationManager.OpenExeConfiguration(ConfigurationUserLevel.None)
 
         ' Keeps Proceed unusable while setup runs. It is switched back on only at the end of Load,
-        ' so if anything below throws before that point, such as an empty list, the button stays
-        ' disabled and ConfigName can never be set from this form.
+        ' so if anything below throws before that point the button stays disabled and ConfigName
+        ' can never be set from this form.
         Me.cmdProceed.Enabled = False
 
         ' Existence is tested by actually opening the file for reading. Only FileNotFoundException
@@ -65,6 +65,7 @@ Public NotInheritable Class cSplashLabCourse
         Try
             'check the existence of configfile
             Dim fs As System.IO.FileStream = IO.File.OpenRead(objConfig.FilePath)
+            fs.Close()
         Catch ex As System.IO.FileNotFoundException
             'reconstruct the configfile
             Dim configXmlDoc1 As New System.Configuration.ConfigXmlDocument
@@ -2678,9 +2679,13 @@ Public NotInheritable Class cSplashLabCourse
 
         ' Preselecting the first entry means SelectedItem already has a value when cmdProceed is
         ' clicked, so ConfigName is never assigned Nothing through an unselected list in the
-        ' ordinary flow. When no group was found the list is empty and setting index 0 raises
-        ' ArgumentOutOfRangeException, so the lines after it do not run and Proceed stays
-        ' disabled.
+        ' ordinary flow. When no group was found the list is empty: the user is told so and the
+        ' form, which has no control box, closes and ends the program.
+        If Me.lstLabCourseConfigs.Items.Count = 0 Then
+            MessageBox.Show("No lab course (LAB_COURSE_1) found in " & objConfig.FilePath, "Lab course configuration", MessageBoxButtons.OK)
+            Me.Close()
+            Exit Sub
+        End If
         Me.lstLabCourseConfigs.SelectedIndex = 0
 
 

@@ -88,6 +88,28 @@ Public Class ProgramTests
     End Sub
 
     <Fact>
+    Public Sub AConfigWithoutCoursesIsReportedAndTheSplashCloses()
+        IO.File.WriteAllText(ConfigPath, "<?xml version=""1.0"" encoding=""utf-8"" ?><configuration />")
+        Dim Shown As New List(Of String)
+        Dim Closer As New Timer With {.Interval = 100}
+        AddHandler Closer.Tick, Sub()
+                                    For Each Box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(Opened) Not TypeOf Opened Is cSplashLabCourse).ToList()
+                                        Shown.Add(Box.Text)
+                                        Box.Close()
+                                    Next
+                                End Sub
+        Closer.Start()
+        Dim Splash As New cSplashLabCourse
+        OpenedForms.Add(Splash)
+        Splash.Show()
+        Closer.Dispose()
+
+        Assert.Equal({"Lab course configuration"}, Shown)
+        Assert.Empty(Splash.lstLabCourseConfigs.Items)
+        Assert.True(Splash.IsDisposed)
+    End Sub
+
+    <Fact>
     Public Sub KeysAreListedWithTheirPS2CodesAndUnmappedKeysAsNotFound()
         StartSplash()
         Dim Main As FrmMain = OpenMain("LAB_COURSE_1")
