@@ -229,14 +229,14 @@ Friend Class cIOPort_GPPin
     ''' waits until it returns.
     ''' </summary>
     Private Sub MyMarshalToForm(ByVal action As String, ByVal textToDisplay As String)
-        If (_Frm Is Nothing OrElse _Frm.IsDisposed) Then Exit Sub
+        If (_Frm Is Nothing) Then
+            Exit Sub
+        End If
+        If (_Frm.IsDisposed) Then Exit Sub
 
         Dim args(1) As Object
         args(0) = action
         args(1) = textToDisplay
-        If (_Frm Is Nothing) Then
-            Exit Sub
-        End If
         Dim m As New MarshalToForm(AddressOf _Frm.AccessForm)
         _Frm.Invoke(m, args)
     End Sub
