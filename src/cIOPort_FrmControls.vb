@@ -183,9 +183,6 @@ Partial Class cIOPort_FrmControls
                     CurrentPortName = GetPortName(Ctrl)
                     Select Case CurrentPortName
                         Case "B", "D", "F"
-                            If CurrentPortName = "D" Then
-                                CurrentPortName = CurrentPortName
-                            End If
                             'movethe pic boxes on the bottom
                             Ctrl.Location = New System.Drawing.Point(0, picboxcount * PICBOX_HEIGHT)
                             ' Strips stack top-down in enumeration order: the first at 0, the
@@ -198,7 +195,7 @@ Partial Class cIOPort_FrmControls
                                 If TypeOf CtrlCh Is PictureBox Then
                                     If InStr(CtrlCh.Name, "_CH# ") > 0 Then
                                         'same as above for Ch pic boxes 
-                                        DirectCast(CtrlCh, PictureBox).Size = New System.Drawing.Size(HostForm.ClientSize.Width / DirectCast(Ctrl, PictureBox).Controls.Count, CtrlCh.Height)
+                                        CtrlCh.Size = New System.Drawing.Size(HostForm.ClientSize.Width / Ctrl.Controls.Count, CtrlCh.Height)
                                         ' Width is the client width divided by the count of
                                         ' all child controls of the strip, not only pin boxes.
                                         ' With 800 px and 8 children each pin is 100 wide, so
@@ -323,14 +320,14 @@ Partial Class cIOPort_FrmControls
             ' of the control collection gives Nothing for a name it does not hold, so the port
             ' letter and pin index must match existing controls or the following member access
             ' throws.
-            Dim CtrlM As System.Windows.Forms.PictureBox = HostForm.Controls(_ConfigName & "_PORT_" & PortName)
-            Dim CtrlM2 As System.Windows.Forms.PictureBox = CtrlM.Controls(CtrlM.Name & "_CH# " & (PinIndex).ToString)
-            Dim Ctrls As System.Windows.Forms.Label = CtrlM2.Controls(CtrlM2.Name + "_LBL")
+            Dim PortBox As System.Windows.Forms.PictureBox = HostForm.Controls(_ConfigName & "_PORT_" & PortName)
+            Dim PinBox As System.Windows.Forms.PictureBox = PortBox.Controls(PortBox.Name & "_CH# " & PinIndex.ToString)
+            Dim PinLabel As System.Windows.Forms.Label = PinBox.Controls(PinBox.Name + "_LBL")
 
             ' ToArgb is signed. Widening to Long and masking with &HFFFFFFFF keeps the
             ' unsigned bits, so Color.Green (FF008000) reads as 4278222848 instead of
             ' -16744448.
-            Return CUInt(CLng(Ctrls.BackColor.ToArgb) And &HFFFFFFFFL)
+            Return CUInt(CLng(PinLabel.BackColor.ToArgb) And &HFFFFFFFFL)
         End Get
 
         Set(value As UInteger)
@@ -340,9 +337,9 @@ Partial Class cIOPort_FrmControls
             End If
 
 
-            Dim CtrlM As System.Windows.Forms.PictureBox = HostForm.Controls(_ConfigName & "_PORT_" & PortName)
-            Dim CtrlM2 As System.Windows.Forms.PictureBox = CtrlM.Controls(CtrlM.Name & "_CH# " & (PinIndex).ToString)
-            Dim Ctrls As System.Windows.Forms.Label = CtrlM2.Controls(CtrlM2.Name + "_LBL")
+            Dim PortBox As System.Windows.Forms.PictureBox = HostForm.Controls(_ConfigName & "_PORT_" & PortName)
+            Dim PinBox As System.Windows.Forms.PictureBox = PortBox.Controls(PortBox.Name & "_CH# " & PinIndex.ToString)
+            Dim PinLabel As System.Windows.Forms.Label = PinBox.Controls(PinBox.Name + "_LBL")
 
             ' sets color from line state
             Select Case value
@@ -350,9 +347,9 @@ Partial Class cIOPort_FrmControls
                 ' Writing back a value read from the getter, which is an ARGB number,
                 ' therefore does nothing.
                 Case 0 'GND = ON
-                    Ctrls.BackColor = Drawing.Color.Green
+                    PinLabel.BackColor = Drawing.Color.Green
                 Case 1 'UT = 3.3AVCC = OFF
-                    Ctrls.BackColor = Drawing.Color.Red
+                    PinLabel.BackColor = Drawing.Color.Red
             End Select
 
         End Set
@@ -371,11 +368,11 @@ Partial Class cIOPort_FrmControls
             ' Resolves through the sender's parent: the label is the parent's child named
             ' parent name + "_LBL". The sender can therefore be the label itself or any
             ' sibling inside the same pin box.
-            Dim lbl As Object = sender.Parent
-            Dim Ctrls As Label
-            Ctrls = lbl.Controls(sender.Parent.Name + "_LBL")
+            Dim PinBox As Object = sender.Parent
+            Dim PinLabel As Label
+            PinLabel = PinBox.Controls(sender.Parent.Name + "_LBL")
 
-            Return CUInt(CLng(Ctrls.BackColor.ToArgb) And &HFFFFFFFFL)
+            Return CUInt(CLng(PinLabel.BackColor.ToArgb) And &HFFFFFFFFL)
 
         End Get
         Set(value As UInteger)
@@ -384,17 +381,17 @@ Partial Class cIOPort_FrmControls
                 Exit Property
             End If
 
-            Dim lbl As Object = sender.Parent
-            Dim Ctrls As Label
-            Ctrls = lbl.Controls(sender.Parent.Name + "_LBL")
+            Dim PinBox As Object = sender.Parent
+            Dim PinLabel As Label
+            PinLabel = PinBox.Controls(sender.Parent.Name + "_LBL")
 
             ' sets color from line state
             Select Case value
                 ' Same state-to-colour mapping as the name-based overload.
                 Case 0 'GND = ON
-                    Ctrls.BackColor = Drawing.Color.Green
+                    PinLabel.BackColor = Drawing.Color.Green
                 Case 1 'UT = 3.3AVCC = OFF
-                    Ctrls.BackColor = Drawing.Color.Red
+                    PinLabel.BackColor = Drawing.Color.Red
             End Select
 
         End Set
