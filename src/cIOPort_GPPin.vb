@@ -99,7 +99,6 @@ Friend Class cIOPort_GPPin
         ' Opens the executable's own configuration file; the lookup below expects group ConfigName
         ' to contain a PORT_<PortName> group.
         MyConfiguration = ConfigurationManager.OpenExeConfiguration(ConfigurationUserLevel.None)
-        Dim MainSectionGroups As ConfigurationSectionGroupCollection = MyConfiguration.SectionGroups
 
         ' Portname: A, B, C, D, E --> [PORT_A], [PORT_B] etc.
         Dim MySectionGroup As ConfigurationSectionGroup = MyConfiguration.SectionGroups(ConfigName).SectionGroups("PORT_" & PortName)
@@ -259,14 +258,12 @@ Friend Class cIOPort_GPPin
     Friend Function Print() As String
         ' Builds one debug line of tab-separated labels and values; Enabled, Mode and DIR values
         ' outside the known cases add nothing to it.
-        Const MyTrue As Boolean = True
-        Const MyFalse As Boolean = Not MyTrue
         Dim S As String = ""
         Select Case Me.Enabled
-            Case MyFalse
+            Case False
                 S &= "Enabled:" & vbTab & "False" & vbTab
 
-            Case MyTrue
+            Case True
                 S &= "Enabled:" & vbTab & "True" & vbTab
 
             Case Else
@@ -316,18 +313,18 @@ Friend Class cIOPort_GPPin
     End Property
 
     ''' <summary>
-    ''' True when Mode is 0, the MODE_BUTTON value.
+    ''' True when Mode is MODE_BUTTON.
     ''' </summary>
     Public ReadOnly Property ModeIsButton() As Boolean
         Get
-            Return (Me.Mode = 0)
+            Return (Me.Mode = MODE_BUTTON)
         End Get
 
     End Property
 
     Public ReadOnly Property ModeIsSwitch() As Boolean
         Get
-            Return (Me.Mode = 1)
+            Return (Me.Mode = MODE_SWITCH)
         End Get
 
     End Property
