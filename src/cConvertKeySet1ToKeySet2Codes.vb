@@ -77,7 +77,7 @@ Class cConvertKeySet1ToKeySet2Codes
         If _Frm Is Nothing Then Exit Sub
         ' An upper bound of 1 gives two slots, one for each parameter of the delegate, in the same
         ' order.
-        Dim args As Object() = New [Object](1) {}
+        Dim args As Object() = New Object(1) {}
         args(0) = action
         args(1) = textToDisplay
         Dim d As New MarshalToForm(AddressOf _Frm.AccessForm)
@@ -93,9 +93,9 @@ Class cConvertKeySet1ToKeySet2Codes
     ''' </summary>
     Default ReadOnly Property KeySet2MakeCode(ByVal e As System.Windows.Forms.KeyEventArgs) As Byte()
         Get
-            ' The object created here is replaced by the loop, which reuses this variable as its
-            ' control variable, so after Exit For the variable still refers to the matched entry.
-            Dim key As New cConvertKeySet1ToKeySet2
+            ' The loop reuses this variable as its control variable, so after Exit For it still
+            ' refers to the matched entry.
+            Dim key As cConvertKeySet1ToKeySet2 = Nothing
             Dim keyFound As Boolean = False
             ' A linear scan that stops at the first entry whose VKey equals the pressed key;
             ' because the table holds Keys.ShiftKey, Keys.Menu, Keys.Return and Keys.OemBackslash
@@ -135,7 +135,7 @@ Class cConvertKeySet1ToKeySet2Codes
             ' Identical in search, reporting and side effects to the make lookup, including
             ' first-match-wins on duplicate keys, but it returns the entry's break sequence
             ' instead.
-            Dim key As New cConvertKeySet1ToKeySet2
+            Dim key As cConvertKeySet1ToKeySet2 = Nothing
             Dim keyFound As Boolean = False
             For Each key In KeySet2ScanCodes
                 If key.VKey = e.KeyCode Then
@@ -208,7 +208,7 @@ Class cConvertKeySet1ToKeySet2Codes
                                           New cConvertKeySet1ToKeySet2(Keys.K, 38, {&H25}, {&H42}, {&HA5}, {&HF0, &H42}, "k", "K"), _
                                           New cConvertKeySet1ToKeySet2(Keys.L, 39, {&H26}, {&H4B}, {&HA6}, {&HF0, &H4B}, "l", "L"), _
                                           New cConvertKeySet1ToKeySet2(Keys.OemSemicolon, 40, {&H27}, {&H4C}, {&HA7}, {&HF0, &H4C}, ";", ":"), _
-                                          New cConvertKeySet1ToKeySet2(Keys.OemQuotes, 41, {&H28}, {&H52}, {&HA8}, {&HF0, &H52}, "'", Chr(CByte(&H22))), _
+                                          New cConvertKeySet1ToKeySet2(Keys.OemQuotes, 41, {&H28}, {&H52}, {&HA8}, {&HF0, &H52}, "'", Chr(&H22)), _
                                           New cConvertKeySet1ToKeySet2(Keys.Return, 43, {&H1C}, {&H5A}, {&H9C}, {&HF0, &H5A}, "Enter", "Enter"), _
                                           New cConvertKeySet1ToKeySet2(Keys.ShiftKey, 44, {&H2A}, {&H12}, {&HAA}, {&HF0, &H12}, "Left Shift", ""), _
                                           New cConvertKeySet1ToKeySet2(Keys.Z, 46, {&H2C}, {&H1A}, {&HAC}, {&HF0, &H1A}, "z", "Z"), _
@@ -241,7 +241,7 @@ Class cConvertKeySet1ToKeySet2Codes
                                           New cConvertKeySet1ToKeySet2(Keys.NumPad7, 91, {&H47}, {&H6C}, {&HC7}, {&HF0, &H6C}, "Keypad 7", ""), _
                                           New cConvertKeySet1ToKeySet2(Keys.NumPad4, 92, {&H4B}, {&H6B}, {&HCB}, {&HF0, &H6B}, "Keypad 4", ""), _
                                           New cConvertKeySet1ToKeySet2(Keys.NumPad1, 93, {&H4F}, {&H69}, {&HCF}, {&HF0, &H69}, "Keypad 1", ""), _
-                                          New cConvertKeySet1ToKeySet2(Keys.Divide, 95, {&HE0, &H35}, {&HE0, &H4A}, {&HE0, &HB5}, {&HE0, &HF0, &H4A}, "Keypad " & CStr(Chr(CByte(&H2F))), ""), _
+                                          New cConvertKeySet1ToKeySet2(Keys.Divide, 95, {&HE0, &H35}, {&HE0, &H4A}, {&HE0, &HB5}, {&HE0, &HF0, &H4A}, "Keypad " & Chr(&H2F), ""), _
                                           New cConvertKeySet1ToKeySet2(Keys.NumPad8, 96, {&H48}, {&H75}, {&HC8}, {&HF0, &H75}, "Keypad 8", ""), _
                                           New cConvertKeySet1ToKeySet2(Keys.NumPad5, 97, {&H4C}, {&H73}, {&HCC}, {&HF0, &H73}, "Keypad 5", ""), _
                                           New cConvertKeySet1ToKeySet2(Keys.NumPad2, 98, {&H50}, {&H72}, {&HD0}, {&HF0, &H72}, "Keypad 2", ""), _
