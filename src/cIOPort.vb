@@ -159,7 +159,7 @@ Friend Class cIOPort
                     Me.GP.RemoveAt(Me.GP.Count - 1)
                 End If
 
-                CurrPin += CType(1, UInt32)
+                CurrPin += 1UI
             End While
 
         End If
