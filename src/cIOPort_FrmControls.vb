@@ -370,7 +370,7 @@ Partial Class cIOPort_FrmControls
             ' sibling inside the same pin box.
             Dim PinBox As Object = sender.Parent
             Dim PinLabel As Label
-            PinLabel = PinBox.Controls(sender.Parent.Name + "_LBL")
+            PinLabel = PinBox.Controls(PinBox.Name + "_LBL")
 
             Return CUInt(CLng(PinLabel.BackColor.ToArgb) And &HFFFFFFFFL)
 
@@ -383,7 +383,7 @@ Partial Class cIOPort_FrmControls
 
             Dim PinBox As Object = sender.Parent
             Dim PinLabel As Label
-            PinLabel = PinBox.Controls(sender.Parent.Name + "_LBL")
+            PinLabel = PinBox.Controls(PinBox.Name + "_LBL")
 
             ' sets color from line state
             Select Case value
